@@ -94,21 +94,22 @@ Public Class FormTests
         Assert.Equal("khopkhun", Clipboard.GetText())
     End Sub
 
+    ' Picks a size in the font dialog's size list, then presses the button.
+    Private Shared Function ChooseSize(ByVal size As String, ByVal button As String) As Action(Of Form)
+        Return Sub(d)
+                   Dim sizes As ListBox = d.Controls.OfType(Of ListBox)().First(Function(l) IsNumeric(l.Text))
+                   sizes.SelectedIndex = sizes.FindStringExact(size)
+                   Press(d, button)
+               End Sub
+    End Function
+
     <Fact>
     Public Sub ThaiFontOkAppliesTheDialogsFontAndCancelKeepsIt()
-        Answer(Sub(d)
-                   Dim sizes As ListBox = d.Controls.OfType(Of ListBox)().First(Function(l) IsNumeric(l.Text))
-                   sizes.SelectedIndex = sizes.FindStringExact("20")
-                   Press(d, "OK")
-               End Sub)
+        Answer(ChooseSize("20", "OK"))
         Click("ThaiFontToolStripMenuItem")
         Assert.Equal(20, Box("Source").Font.SizeInPoints)
         Assert.Equal(Box("Source").Font, Box("Spell").Font)
-        Answer(Sub(d)
-                   Dim sizes As ListBox = d.Controls.OfType(Of ListBox)().First(Function(l) IsNumeric(l.Text))
-                   sizes.SelectedIndex = sizes.FindStringExact("9")
-                   Press(d, "Cancel")
-               End Sub)
+        Answer(ChooseSize("9", "Cancel"))
         Click("ThaiFontToolStripMenuItem")
         Assert.Equal(20, Box("Spell").Font.SizeInPoints)
     End Sub

@@ -121,7 +121,8 @@ Public Class ThaiTranslite
     ' Reads the syllable at p into sound and returns where the next one starts, or p if none does.
     Private Function ReadSyllable(ByVal s As String, ByVal p As Integer, ByRef sound As String) As Integer
         For Each form In Vowels
-            Dim pattern As String = Split(form, "=")(0), vowel As String = Split(form, "=")(1)
+            Dim parts() As String = Split(form, "=")
+            Dim pattern As String = parts(0), vowel As String = parts(1)
             Dim lead As Integer = pattern.IndexOf("_"c), after As String = pattern.Substring(lead + 1)
             Dim j As Integer = p + lead
             If Mid(s, p + 1, lead) <> pattern.Substring(0, lead) OrElse Not IsConsonant(s, j) Then Continue For
