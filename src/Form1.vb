@@ -13,7 +13,7 @@ Public Class Form1
 
     Private Sub Copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Copy.Click
         If CopyBothThaiAndRomanToolStripMenuItem.Checked = False Then
-            My.Computer.Clipboard.SetText(Target.Text)
+            If Target.Text <> "" Then My.Computer.Clipboard.SetText(Target.Text)
             ' Target has HideSelection off, so the selection stays visible after focus moves to
             ' the button and shows what was copied.
             Target.SelectAll()
@@ -27,7 +27,7 @@ Public Class Form1
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
 
-        My.Computer.Clipboard.SetText(Target.Text)
+        If Target.Text <> "" Then My.Computer.Clipboard.SetText(Target.Text)
         Target.Select(0, Target.Text.Length)
     End Sub
 
@@ -104,8 +104,8 @@ Public Class Form1
     End Sub
 
     Private Sub Window874ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Window874ToolStripMenuItem.Click
-        UnicodeToolStripMenuItem.Checked = True
-        Window874ToolStripMenuItem.Checked = False
+        UnicodeToolStripMenuItem.Checked = False
+        Window874ToolStripMenuItem.Checked = True
     End Sub
 
     Private Sub UnicodeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnicodeToolStripMenuItem.Click
@@ -216,16 +216,19 @@ Public Class Form1
                 Else
                     CB = "ignore"
                 End If
-                If Window874ToolStripMenuItem.Checked = True Then
-                    OutText = objTTranslite.RomanFile(openFileDialog1.FileName, PrpN, Oneword, CB)
-                Else
-                    OutText = objTTranslite.RomanFile(openFileDialog1.FileName, PrpN, Oneword, CB)
-                End If
+                Try
+                    If Window874ToolStripMenuItem.Checked = True Then
+                        OutText = objTTranslite.RomanFile(openFileDialog1.FileName, PrpN, Oneword, CB)
+                    Else
+                        OutText = objTTranslite.RomanFile(openFileDialog1.FileName, PrpN, Oneword, CB)
+                    End If
+                Finally
+                    myStream.Close()
+                End Try
                 ' OutText is what the component returns for the file, and it is shown as the
                 ' romanized file's name.
                 MsgBox("Romanized file is " & OutText)
                 Spell.Text = "Done"
-                myStream.Close()
             End If
 
         End If
@@ -297,14 +300,17 @@ Public Class Form1
                 End If
                 ' Window-874 is checked in the designer and its menu is hidden, so RomanFileFL is
                 ' the call made by default.
-                If Window874ToolStripMenuItem.Checked = True Then
-                    OutText = objTTranslite.RomanFileFL(openFileDialog1.FileName, PrpN, Oneword, CB)
-                Else
-                    OutText = objTTranslite.RomanFile(openFileDialog1.FileName, PrpN, Oneword, CB)
-                End If
+                Try
+                    If Window874ToolStripMenuItem.Checked = True Then
+                        OutText = objTTranslite.RomanFileFL(openFileDialog1.FileName, PrpN, Oneword, CB)
+                    Else
+                        OutText = objTTranslite.RomanFile(openFileDialog1.FileName, PrpN, Oneword, CB)
+                    End If
+                Finally
+                    myStream.Close()
+                End Try
                 MsgBox("Romanized file is " & OutText)
                 Spell.Text = "Done"
-                myStream.Close()
             End If
 
         End If

@@ -74,6 +74,10 @@ Public Class FormTests
     <Fact>
     Public Sub CopyButtonCopiesTargetOrBothWithTheOption()
         Dim copy As Button = CType(form.Controls.Find("Copy", True)(0), Button)
+        Clipboard.SetText("-")
+        copy.PerformClick()
+        Click("CopyToolStripMenuItem")
+        Assert.Equal("-", Clipboard.GetText())
         Box("Source").Text = "น้ำ"
         copy.PerformClick()
         Assert.Equal("nam", Clipboard.GetText())

@@ -134,7 +134,7 @@ Public Class ThaiTranslite
             Dim open As Boolean = vowel.EndsWith("*")
             vowel = vowel.TrimEnd("*"c)
             If vowel = "" Then vowel = If(IsConsonant(s, k) AndAlso Not Starts(s, k), "o", "a")
-            sound = Letters(s(j))(0) & If(cluster, Letters(s(j + 1))(0), "") & vowel
+            sound = If(cluster AndAlso s(j) = "ห"c, "", Letters(s(j))(0)) & If(cluster, Letters(s(j + 1))(0), "") & vowel
             If Not open AndAlso IsConsonant(s, k) AndAlso Not Starts(s, k) Then
                 ' A final that repeats the vowel's last letter adds nothing, as in ไทย thai.
                 If Not vowel.EndsWith(Letters(s(k))(1)) Then sound &= Letters(s(k))(1)
@@ -157,10 +157,11 @@ Public Class ThaiTranslite
         Return Signs.IndexOf(s(k)) >= 0
     End Function
 
-    ' ร ล ว after ก ข ค ต ป พ make one cluster with a vowel after them.
+    ' ร ล ว after ก ข ค ต ป พ make one cluster with a vowel after them, and so does a silent ห before
+    ' ง ญ น ม ย ร ล ว.
     Private Function IsCluster(ByVal s As String, ByVal j As Integer, ByVal lead As Boolean) As Boolean
-        Return "กขคตปพ".IndexOf(s(j)) >= 0 AndAlso IsConsonant(s, j + 1) AndAlso "รลว".IndexOf(s(j + 1)) >= 0 AndAlso
-            (lead OrElse IsSign(s, j + 2))
+        Return IsConsonant(s, j + 1) AndAlso (lead OrElse IsSign(s, j + 2)) AndAlso
+            ("กขคตปพ".IndexOf(s(j)) >= 0 AndAlso "รลว".IndexOf(s(j + 1)) >= 0 OrElse s(j) = "ห"c AndAlso "งญนมยรลว".IndexOf(s(j + 1)) >= 0)
     End Function
 
     ' Whether the consonant at k starts a syllable: a vowel sign follows it or its cluster, or one
