@@ -68,12 +68,16 @@ Public Class ThaiTranslite
 
     Private Function WriteLines(ByVal fileName As String, ByVal ending As String, ByVal rows As List(Of String()), ByVal fixedLength As Boolean) As String
         Dim outName As String = Path.Combine(Path.GetDirectoryName(Path.GetFullPath(fileName)), Path.GetFileNameWithoutExtension(fileName) & ending)
-        Dim lines As New List(Of String)
+        Dim lines As New List(Of String), widths(1) As Integer
+        For Each row In rows
+            For c = 0 To row.Length - 1
+                widths(c) = Math.Max(widths(c), row(c).Length)
+            Next
+        Next
         For Each row In rows
             If fixedLength Then
                 For c = 0 To row.Length - 1
-                    Dim column As Integer = c
-                    row(c) = row(c).PadRight(rows.Max(Function(x) x(column).Length))
+                    row(c) = row(c).PadRight(widths(c))
                 Next
             End If
             lines.Add(Join(row, ":"))
