@@ -173,11 +173,11 @@ Public Class Form1
         ' The component returns the romanized text and the pronunciation in one string, joined by
         ' "#|#". The part before it goes to Target and the part after it to Spell.
         OutText = objTTranslite.Roman(Source.Text, PrpN, Oneword, OutType)
-        Dim n() As String
-        n = Split(OutText, "#|#")
-        Target.Text = n(0)
+        Dim parts() As String
+        parts = Split(OutText, "#|#")
+        Target.Text = parts(0)
         If ShowPronunciationToolStripMenuItem.Checked = True Then
-            Spell.Text = n(1)
+            Spell.Text = parts(1)
         End If
     End Sub
     ''' <summary>
