@@ -8,9 +8,9 @@ Public Class ThaiTranslite
     Private Shared ReadOnly Letters As New Dictionary(Of Char, String())
     ' Vowel forms, longest first. _ stands for the initial consonant or cluster; a form marked *
     ' ends its syllable, and the bare _ reads "a" or "o" as the next consonant decides.
-    Private Shared ReadOnly Vowels() As String = Split("เ_ือ=uea เ_ีย=ia เ_าะ=o* เ_า=ao* เ_อ=oe* เ_ิ=oe เ_็=e เ_ะ=e* เ_=e " &
+    Private Shared ReadOnly Vowels()() As String = Array.ConvertAll(Split("เ_ือ=uea เ_ีย=ia เ_าะ=o* เ_า=ao* เ_อ=oe* เ_ิ=oe เ_็=e เ_ะ=e* เ_=e " &
         "แ_็=ae แ_ะ=ae* แ_=ae โ_ะ=o* โ_=o ใ_=ai ไ_=ai _ัว=ua* _ั=a _ะ=a* _า=a _ำ=am* _ิ=i _ี=i _ึ=ue _ือ=ue* " &
-        "_ื=ue _ุ=u _ู=u _อ=o _=")
+        "_ื=ue _ุ=u _ู=u _อ=o _="), Function(form) Split(form, "="))
     Private Const Signs As String = "ะัาำิีึืุู็"
 
     Shared Sub New()
@@ -125,8 +125,7 @@ Public Class ThaiTranslite
     ' Reads the syllable at p into sound and returns where the next one starts, or p if none does.
     Private Function ReadSyllable(ByVal s As String, ByVal p As Integer, ByRef sound As String) As Integer
         For Each form In Vowels
-            Dim parts() As String = Split(form, "=")
-            Dim pattern As String = parts(0), vowel As String = parts(1)
+            Dim pattern As String = form(0), vowel As String = form(1)
             Dim lead As Integer = pattern.IndexOf("_"c), after As String = pattern.Substring(lead + 1)
             Dim j As Integer = p + lead
             If Mid(s, p + 1, lead) <> pattern.Substring(0, lead) OrElse Not IsConsonant(s, j) Then Continue For
